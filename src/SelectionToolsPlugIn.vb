@@ -40,10 +40,10 @@ Public Class SelectionToolsPlugIn
     End Property
 
     ''' <summary>
-    ' '     On 64bit Rhino gives the plugin tiles in the Helper like this: "Selection Tools 1.x (x64)"
-    ' '     You need to overwrite this to avoid that string in the Helper panel.
-    ' '     Note: your product commercial name MUST match that of the one set on Gumroad!
-    ' '     </summary>
+    ''' On 64bit Rhino gives the plugin titles in the Helper like this: "Selection Tools 1.x (x64)"
+    ''' You need to overwrite this to avoid that string in the Helper panel.
+    ''' Note: your product commercial name MUST match that of the one set on Gumroad!
+    ''' </summary>
     Public Overrides ReadOnly Property ProductCommercialName As String
         Get
             Return "Selection Tools 1.x"
